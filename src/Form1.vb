@@ -169,7 +169,7 @@ Public Class Form1
                     ' started material.
                     Dim newLine As String = currentLine.Remove(0, 9) ' remove Material.
                     propName = Split(newLine, " ")(0)
-                    propVal = Trim(Split(newLine, " ")(1))
+                    propVal = Trim(Split(newLine, " ", 2)(1))
                     currentMaterial.AddMaterialProperty(New MaterialPropery(propName, propVal))
                 End If
             Else
