@@ -223,6 +223,7 @@ Public Class Form1
     Public Sub DisplaySrcMaterialProps()
         Dim mat As Material = CType(lbxMaterialsSrc.SelectedItem, Material)
         pnlMaterialProps.Controls.Clear()
+        If mat.props Is Nothing Then Exit Sub
         ' Each control is stacked below the previous one, and AutoScroll on the panel handles
         ' overflow.
         Dim y As Integer = 0
