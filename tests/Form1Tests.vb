@@ -94,8 +94,8 @@ MaterialManager.damageMod 0.5
             f.lbxCells.SelectedIndex = 0
             f.Panel1.Controls.Cast(Of mats.CellPropsrControl).First().tbxValue.Text = "3"
             f.pnlMaterialProps.Controls.Cast(Of mats.CellPropsrControl).Last().tbxValue.Text = """1 2 3"""
-            f.Click(f.Button2)
-            f.Click(f.Button3)
+            f.Press(f.Button2)
+            f.Press(f.Button3)
             Assert.Contains("Material.singleSkin ""1 2 3""" & vbLf & "Material.active 2", f.Saved("materialManagerDefine.con"))
             Assert.Contains("createCell 1 2" & vbLf & "MaterialManager.damageMod 3" & vbLf, f.Saved("materialManagerSettings.con"))
         End Using
@@ -105,10 +105,10 @@ MaterialManager.damageMod 0.5
     Public Sub CreateCellAddsPairWithDamageModAndShowsAllCells()
         Using f As New TestForm(Define, Settings)
             f.lbxMaterialsSrc.SelectedIndex = 0
-            f.Click(f.btnSelectAllFromSrc)
+            f.Press(f.btnSelectAllFromSrc)
             f.lbxMaterialsDst.SelectedIndex = 2
             Assert.True(f.btnAddCell.Enabled)
-            f.Click(f.btnAddCell)
+            f.Press(f.btnAddCell)
             Assert.Equal({"1 -> 2", "2 -> 1", "2 -> 4", "1 -> 4"}, Texts(f.lbxCells))
             Dim cell As mats.MaterialManagerCell = f.lbxCells.Items(3)
             Assert.Equal({"damageMod" & vbTab & "1"}, cell.props.Select(Function(p) p.ToString()))
@@ -119,7 +119,7 @@ MaterialManager.damageMod 0.5
     Public Sub DeleteCellRemovesTheSelectedCell()
         Using f As New TestForm(Define, Settings)
             f.lbxCells.SelectedIndex = 1
-            f.Click(f.btnDeleteCell)
+            f.Press(f.btnDeleteCell)
             Assert.Equal({"1 -> 2", "2 -> 4"}, Texts(f.lbxCells))
             Assert.Equal({"1 -> 2", "2 -> 4"}, Texts(f.lbxMasterCellList))
         End Using
@@ -129,12 +129,12 @@ MaterialManager.damageMod 0.5
     Public Sub AllArrowsShowCellsOfSelectedMaterialAndResetShowsAll()
         Using f As New TestForm(Define, Settings)
             f.lbxMaterialsSrc.SelectedIndex = 1
-            f.Click(f.btnSelectAllFromSrc)
+            f.Press(f.btnSelectAllFromSrc)
             Assert.Equal({"2 -> 1", "2 -> 4"}, Texts(f.lbxCells))
             f.lbxMaterialsDst.SelectedIndex = 0
-            f.Click(f.btnSelectAllFromDst)
+            f.Press(f.btnSelectAllFromDst)
             Assert.Equal({"2 -> 1"}, Texts(f.lbxCells))
-            f.Click(f.btnResetCells)
+            f.Press(f.btnResetCells)
             Assert.Equal({"1 -> 2", "2 -> 1", "2 -> 4"}, Texts(f.lbxCells))
         End Using
     End Sub
@@ -144,7 +144,7 @@ MaterialManager.damageMod 0.5
         Using f As New TestForm(Define, Settings)
             Dim okEnabled As New List(Of Boolean)
             f.lbxMaterialsSrc.SelectedIndex = 2
-            f.Click(f.btnAddMatProp, Sub(d)
+            f.Press(f.btnAddMatProp, Sub(d)
                                          d.tbxPropertyValue.Text = "5"
                                          okEnabled.Add(d.Button1.Enabled)
                                          d.tbxPropertyName.Text = "hardness"
@@ -154,13 +154,13 @@ MaterialManager.damageMod 0.5
             Assert.Equal({False, True}, okEnabled)
             Assert.Equal({"friction 0.6", "hardness 5"}, Rows(f.pnlMaterialProps))
             f.lbxCells.SelectedIndex = 0
-            f.Click(f.btnAddCellProp, Sub(d)
+            f.Press(f.btnAddCellProp, Sub(d)
                                           d.tbxPropertyName.Text = "impactSound"
                                           d.tbxPropertyValue.Text = "hit"
                                           d.Button2.PerformClick()
                                       End Sub)
             Assert.Equal({"damageMod 1"}, Rows(f.Panel1))
-            f.Click(f.btnAddCellProp, Sub(d)
+            f.Press(f.btnAddCellProp, Sub(d)
                                           d.tbxPropertyName.Text = "impactSound"
                                           d.tbxPropertyValue.Text = "hit"
                                           d.Button1.PerformClick()
@@ -172,7 +172,7 @@ MaterialManager.damageMod 0.5
     <Fact>
     Public Sub SaveDefineWritesEveryMaterialAsItWasRead()
         Using f As New TestForm(Define, Settings)
-            f.Click(f.Button2)
+            f.Press(f.Button2)
             Assert.Equal({"materialManagerDefine.con SAVED"}, f.Messages)
             Assert.Equal(Define, f.Saved("materialManagerDefine.con"))
         End Using
@@ -182,7 +182,7 @@ MaterialManager.damageMod 0.5
     Public Sub SaveSettingsWritesEditedHeaderBlankLineAndCells()
         Using f As New TestForm(Define, Settings)
             f.tbxHeader.Text = "rem edited" & vbCrLf & "rem second" & vbCrLf
-            f.Click(f.Button3)
+            f.Press(f.Button3)
             Assert.Equal({"materialManagerSettings.con SAVED"}, f.Messages)
             Assert.Equal(Settings.Replace("rem cells", "rem edited" & vbLf & "rem second"), f.Saved("materialManagerSettings.con"))
         End Using
@@ -192,7 +192,7 @@ MaterialManager.damageMod 0.5
     Public Sub SaveThatCannotWriteSaysSo()
         Using f As New TestForm(Define, Settings)
             f.SetPath("matSetnPath", f.Folder & "\missing\materialManagerSettings.con")
-            f.Click(f.Button3)
+            f.Press(f.Button3)
             Assert.StartsWith("ERROR SAVING", f.Messages.Single())
         End Using
     End Sub
@@ -222,13 +222,13 @@ Material.name ""glass""
             f.lbxMaterialsSrc.SelectedIndex = 3
             Assert.Empty(Rows(f.pnlMaterialProps))
             Assert.True(f.btnAddMatProp.Enabled)
-            f.Click(f.btnAddMatProp, Sub(d)
+            f.Press(f.btnAddMatProp, Sub(d)
                                          d.tbxPropertyName.Text = "friction"
                                          d.tbxPropertyValue.Text = "0.2"
                                          d.Button1.PerformClick()
                                      End Sub)
             Assert.Equal({"friction 0.2"}, Rows(f.pnlMaterialProps))
-            f.Click(f.Button2)
+            f.Press(f.Button2)
             Assert.EndsWith("Material.name ""glass""" & vbLf & "Material.friction 0.2" & vbLf, f.Saved("materialManagerDefine.con"))
         End Using
     End Sub

@@ -36,7 +36,7 @@ Public Class TestForm
     ''' Clicks b. A New Property dialog that the click opens is handed to answer, which closes it;
     ''' a message box is closed and its text kept in Messages.
     ''' </summary>
-    Public Sub Click(b As Button, Optional answer As Action(Of mats.NewPropertyForm) = Nothing)
+    Public Sub Press(b As Button, Optional answer As Action(Of mats.NewPropertyForm) = Nothing)
         Dim t As New Timer With {.Interval = 50}
         AddHandler t.Tick, Sub()
                                Dim d As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(o) o IsNot Me AndAlso o.Visible)
