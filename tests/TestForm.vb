@@ -28,6 +28,11 @@ Public Class TestForm
         GetType(mats.Form1).GetField(field, BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(Me, value)
     End Sub
 
+    Protected Overloads Overrides Sub Dispose(disposing As Boolean)
+        MyBase.Dispose(disposing)
+        If disposing Then Directory.Delete(Folder, True)
+    End Sub
+
     Public Function Saved(name As String) As String
         Return File.ReadAllText(Path.Combine(Folder, name)).Replace(vbCr, "")
     End Function
