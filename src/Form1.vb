@@ -43,9 +43,9 @@ Public Class Form1
             If headerFinished = False Then
                 ' Everything before the first createCell line is kept verbatim in tbxHeader and
                 ' written back ahead of the cells on save. When this loop ends, currentLine
-                ' already holds that first createCell line, so it is parsed in this same pass
-                ' without another ReadLine.
-                Do While (currentLine.StartsWith("MaterialManager.createCell") = False)
+                ' already holds that first createCell line (Nothing when there is none), so it
+                ' is parsed in this same pass without another ReadLine.
+                Do While (currentLine IsNot Nothing AndAlso currentLine.StartsWith("MaterialManager.createCell") = False)
                     tbxHeader.AppendText(currentLine & vbCrLf)
                     currentLine = objReader.ReadLine()
                 Loop
@@ -69,6 +69,7 @@ Public Class Form1
                         ' read it's properties
                         ' note: readMaterialDefine looks for active and count statements first. this doesn't old these values and so they are instead accepted in any order and only once.
                         currentLine = objReader.ReadLine()
+                        If currentLine Is Nothing Then Exit Do
                         ' Continue While goes back to the top with currentLine still holding the
                         ' next createCell line, so that cell is parsed without reading a new line.
                         If currentLine.StartsWith("MaterialManager.createCell") = True Then
@@ -203,8 +204,8 @@ Public Class Form1
         Dim srcId, dstId As Integer
         srcId = CType(lbxMaterialsSrc.SelectedItem, Material).id
         dstId = CType(lbxMaterialsDst.SelectedItem, Material).id
-        ' Only the cells currently shown in lbxCells are checked, not lbxMasterCellList.
-        btnAddCell.Enabled = Not CellExitsInObjectCollection(srcId, dstId, lbxCells.Items)
+        ' Every cell is checked, also those that the all -> buttons hide from lbxCells.
+        btnAddCell.Enabled = Not CellExitsInObjectCollection(srcId, dstId, lbxMasterCellList.Items)
     End Sub
     Private Sub lbxMaterialsSrc_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lbxMaterialsSrc.SelectedIndexChanged
         ' Compare runs before the null check because it exits on its own when either side has no
@@ -453,6 +454,7 @@ Public Class Form1
         ' The shown list is rebuilt from the master list, so the new cell appears even when
         ' lbxCells was narrowed.
         btnResetCells_Click(Nothing, Nothing)
+        CheckForCreateCellEnabled()
     End Sub
     Private Sub pnlMaterialProps_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles pnlMaterialProps.Paint
 
@@ -500,10 +502,9 @@ Public Class Form1
             ' CreateText overwrites the existing file.
             objWriter = file.CreateText
             For Each line As String In Split(tbxHeader.Text, vbCrLf)
-                ' Lines of zero or one character are dropped. This removes the empty entry after
-                ' the final vbCrLf, so blank lines do not build up over repeated load and save
-                ' cycles.
-                If line.Length > 1 Then
+                ' Empty lines are dropped. This removes the empty entry after the final vbCrLf,
+                ' so blank lines do not build up over repeated load and save cycles.
+                If line.Length > 0 Then
                     objWriter.WriteLine(line)
                 End If
             Next
@@ -520,6 +521,7 @@ Public Class Form1
                     Next
                 End If
             Next
+            objWriter.Close()
             MsgBox("materialManagerSettings.con SAVED")
         Catch ex As Exception
             MsgBox("ERROR SAVING: " & ex.ToString, , "SAVED OK")
@@ -548,6 +550,7 @@ Public Class Form1
                     Next
                 End If
             Next
+            objWriter.Close()
             MsgBox("materialManagerDefine.con SAVED")
         Catch ex As Exception
             MsgBox("ERROR SAVING: " & ex.ToString, , "SAVED OK")

@@ -109,6 +109,7 @@ MaterialManager.damageMod 0.5
             f.lbxMaterialsDst.SelectedIndex = 2
             Assert.True(f.btnAddCell.Enabled)
             f.Press(f.btnAddCell)
+            Assert.False(f.btnAddCell.Enabled)
             Assert.Equal({"1 -> 2", "2 -> 1", "2 -> 4", "1 -> 4"}, Texts(f.lbxCells))
             Dim cell As mats.MaterialManagerCell = f.lbxCells.Items(3)
             Assert.Equal({"damageMod" & vbTab & "1"}, cell.props.Select(Function(p) p.ToString()))
@@ -122,6 +123,14 @@ MaterialManager.damageMod 0.5
             f.Press(f.btnDeleteCell)
             Assert.Equal({"1 -> 2", "2 -> 4"}, Texts(f.lbxCells))
             Assert.Equal({"1 -> 2", "2 -> 4"}, Texts(f.lbxMasterCellList))
+            f.lbxCells.SelectedIndex = 0
+            f.Press(f.btnDeleteCell)
+            f.lbxCells.SelectedIndex = 0
+            f.Press(f.btnDeleteCell)
+            f.Press(f.Button3)
+            f.ReadMaterialSettings()
+            Assert.Empty(f.lbxCells.Items)
+            Assert.Equal("rem cells" & vbCrLf & vbCrLf, f.tbxHeader.Text)
         End Using
     End Sub
 
@@ -134,6 +143,8 @@ MaterialManager.damageMod 0.5
             f.lbxMaterialsDst.SelectedIndex = 0
             f.Press(f.btnSelectAllFromDst)
             Assert.Equal({"2 -> 1"}, Texts(f.lbxCells))
+            f.lbxMaterialsDst.SelectedIndex = 2
+            Assert.False(f.btnAddCell.Enabled)
             f.Press(f.btnResetCells)
             Assert.Equal({"1 -> 2", "2 -> 1", "2 -> 4"}, Texts(f.lbxCells))
         End Using
@@ -211,6 +222,9 @@ MaterialManager.impactSound ""hit hard""
             Assert.Equal({"1 -> 2", "2 -> 1", "2 -> 4"}, Texts(f.lbxCells))
             Assert.Null(CType(f.lbxCells.Items(0), mats.MaterialManagerCell).props)
             Assert.Equal({"impactSound ""hit hard"""}, CType(f.lbxCells.Items(2), mats.MaterialManagerCell).props.Select(Function(p) p.name & " " & p.value))
+        End Using
+        Using f As New TestForm(Define, Settings & "MaterialManager.createCell 4 1")
+            Assert.Equal("4 -> 1", f.lbxCells.Items(3).ToString())
         End Using
     End Sub
 
