@@ -24,7 +24,7 @@ Partial Class Form1
     Friend WithEvents lbxMaterialsDst As System.Windows.Forms.ListBox
     Friend WithEvents lbxCells As System.Windows.Forms.ListBox
     Friend WithEvents lbxMasterMatList As System.Windows.Forms.ListBox
-    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents pnlCellProps As System.Windows.Forms.Panel
     Friend WithEvents lbxMasterCellList As System.Windows.Forms.ListBox
     Friend WithEvents btnSelectAllFromSrc As System.Windows.Forms.Button
     Friend WithEvents btnResetCells As System.Windows.Forms.Button
@@ -35,8 +35,8 @@ Partial Class Form1
     Friend WithEvents btnDstFilterFromCells As System.Windows.Forms.Button
     Friend WithEvents tbxHeader As System.Windows.Forms.TextBox
     Friend WithEvents Label3 As System.Windows.Forms.Label
-    Friend WithEvents Button2 As System.Windows.Forms.Button
-    Friend WithEvents Button3 As System.Windows.Forms.Button
+    Friend WithEvents btnSaveDefine As System.Windows.Forms.Button
+    Friend WithEvents btnSaveSettings As System.Windows.Forms.Button
     Friend WithEvents btnAddCell As System.Windows.Forms.Button
     Friend WithEvents pnlMaterialProps As System.Windows.Forms.Panel
     Friend WithEvents btnAddMatProp As System.Windows.Forms.Button
@@ -57,7 +57,7 @@ Partial Class Form1
         Me.lbxCells = New System.Windows.Forms.ListBox
         Me.btnSelectAllFromSrc = New System.Windows.Forms.Button
         Me.lbxMasterCellList = New System.Windows.Forms.ListBox
-        Me.Panel1 = New System.Windows.Forms.Panel
+        Me.pnlCellProps = New System.Windows.Forms.Panel
         Me.btnResetCells = New System.Windows.Forms.Button
         Me.Label1 = New System.Windows.Forms.Label
         Me.Label2 = New System.Windows.Forms.Label
@@ -66,8 +66,8 @@ Partial Class Form1
         Me.btnDstFilterFromCells = New System.Windows.Forms.Button
         Me.tbxHeader = New System.Windows.Forms.TextBox
         Me.Label3 = New System.Windows.Forms.Label
-        Me.Button2 = New System.Windows.Forms.Button
-        Me.Button3 = New System.Windows.Forms.Button
+        Me.btnSaveDefine = New System.Windows.Forms.Button
+        Me.btnSaveSettings = New System.Windows.Forms.Button
         Me.btnAddCell = New System.Windows.Forms.Button
         Me.pnlMaterialProps = New System.Windows.Forms.Panel
         Me.btnAddMatProp = New System.Windows.Forms.Button
@@ -139,14 +139,14 @@ Partial Class Form1
         Me.lbxMasterCellList.TabIndex = 12
         Me.lbxMasterCellList.Visible = False
         '
-        'Panel1
+        'pnlCellProps
         '
-        Me.Panel1.AutoScroll = True
-        Me.Panel1.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel1.Location = New System.Drawing.Point(400, 336)
-        Me.Panel1.Name = "Panel1"
-        Me.Panel1.Size = New System.Drawing.Size(280, 104)
-        Me.Panel1.TabIndex = 14
+        Me.pnlCellProps.AutoScroll = True
+        Me.pnlCellProps.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.pnlCellProps.Location = New System.Drawing.Point(400, 336)
+        Me.pnlCellProps.Name = "pnlCellProps"
+        Me.pnlCellProps.Size = New System.Drawing.Size(280, 104)
+        Me.pnlCellProps.TabIndex = 14
         '
         'btnResetCells
         '
@@ -216,21 +216,21 @@ Partial Class Form1
         Me.Label3.TabIndex = 22
         Me.Label3.Text = " Header for:   materialManagerSettings.con"
         '
-        'Button2
+        'btnSaveDefine
         '
-        Me.Button2.Location = New System.Drawing.Point(88, 512)
-        Me.Button2.Name = "Button2"
-        Me.Button2.Size = New System.Drawing.Size(200, 23)
-        Me.Button2.TabIndex = 23
-        Me.Button2.Text = "Save: materialManagerDefine.con"
+        Me.btnSaveDefine.Location = New System.Drawing.Point(88, 512)
+        Me.btnSaveDefine.Name = "btnSaveDefine"
+        Me.btnSaveDefine.Size = New System.Drawing.Size(200, 23)
+        Me.btnSaveDefine.TabIndex = 23
+        Me.btnSaveDefine.Text = "Save: materialManagerDefine.con"
         '
-        'Button3
+        'btnSaveSettings
         '
-        Me.Button3.Location = New System.Drawing.Point(88, 552)
-        Me.Button3.Name = "Button3"
-        Me.Button3.Size = New System.Drawing.Size(200, 23)
-        Me.Button3.TabIndex = 24
-        Me.Button3.Text = "Save: materialManagerSettings.con"
+        Me.btnSaveSettings.Location = New System.Drawing.Point(88, 552)
+        Me.btnSaveSettings.Name = "btnSaveSettings"
+        Me.btnSaveSettings.Size = New System.Drawing.Size(200, 23)
+        Me.btnSaveSettings.TabIndex = 24
+        Me.btnSaveSettings.Text = "Save: materialManagerSettings.con"
         '
         'btnAddCell
         '
@@ -339,8 +339,8 @@ Partial Class Form1
         Me.Controls.Add(Me.btnAddMatProp)
         Me.Controls.Add(Me.pnlMaterialProps)
         Me.Controls.Add(Me.btnAddCell)
-        Me.Controls.Add(Me.Button3)
-        Me.Controls.Add(Me.Button2)
+        Me.Controls.Add(Me.btnSaveSettings)
+        Me.Controls.Add(Me.btnSaveDefine)
         Me.Controls.Add(Me.Label3)
         Me.Controls.Add(Me.tbxHeader)
         Me.Controls.Add(Me.btnDstFilterFromCells)
@@ -349,7 +349,7 @@ Partial Class Form1
         Me.Controls.Add(Me.Label2)
         Me.Controls.Add(Me.Label1)
         Me.Controls.Add(Me.btnResetCells)
-        Me.Controls.Add(Me.Panel1)
+        Me.Controls.Add(Me.pnlCellProps)
         Me.Controls.Add(Me.lbxMasterCellList)
         Me.Controls.Add(Me.btnSelectAllFromSrc)
         Me.Controls.Add(Me.lbxCells)

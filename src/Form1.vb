@@ -314,7 +314,7 @@ Public Class Form1
         Next
     End Sub
     Private Sub lbxCells_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lbxCells.SelectedIndexChanged
-        Panel1.Controls.Clear()
+        pnlCellProps.Controls.Clear()
         btnDeleteCell.Enabled = False
         btnAddCellProp.Enabled = False
 
@@ -350,7 +350,7 @@ Public Class Form1
         dontCompare = False
     End Sub
     Public Sub DisplayCellProperties()
-        Panel1.Controls.Clear()
+        pnlCellProps.Controls.Clear()
         If lbxCells.SelectedItem Is Nothing Then
             Exit Sub
         End If
@@ -361,7 +361,7 @@ Public Class Form1
         Dim y As Integer = 0
         For Each prop As CellProperty In cell.props
             Dim ctrl As CellPropsrControl = New CellPropsrControl(prop)
-            Panel1.Controls.Add(ctrl)
+            pnlCellProps.Controls.Add(ctrl)
             ctrl.Location = New Point(0, y)
             y = y + ctrl.Height
         Next
@@ -495,7 +495,7 @@ Public Class Form1
         lbxMasterCellList.Items.Remove(delCell)
         btnResetCells_Click(Nothing, Nothing) ' reset the cells listbox
     End Sub
-    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
+    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSaveSettings.Click
         Dim objWriter As StreamWriter
         Try
             Dim file As New System.IO.FileInfo(matSetnPath)
@@ -534,7 +534,7 @@ Public Class Form1
             End Try
         End Try
     End Sub
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSaveDefine.Click
         Dim objWriter As StreamWriter
         Try
             Dim file As New System.IO.FileInfo(matDefPath)

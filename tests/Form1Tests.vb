@@ -82,7 +82,7 @@ MaterialManager.damageMod 0.5
             f.lbxCells.SelectedIndex = 1
             Assert.Equal("Metal (2)", f.lbxMaterialsSrc.SelectedItem.ToString())
             Assert.Equal("concrete (1)", f.lbxMaterialsDst.SelectedItem.ToString())
-            Assert.Equal({"damageMod 2"}, Rows(f.Panel1))
+            Assert.Equal({"damageMod 2"}, Rows(f.pnlCellProps))
             Assert.True(f.btnDeleteCell.Enabled)
             Assert.True(f.btnAddCellProp.Enabled)
         End Using
@@ -92,10 +92,10 @@ MaterialManager.damageMod 0.5
     Public Sub EditingARowChangesThePropertyThatSaveWrites()
         Using f As New TestForm(Define, Settings)
             f.lbxCells.SelectedIndex = 0
-            f.Panel1.Controls.Cast(Of mats.CellPropsrControl).First().tbxValue.Text = "3"
+            f.pnlCellProps.Controls.Cast(Of mats.CellPropsrControl).First().tbxValue.Text = "3"
             f.pnlMaterialProps.Controls.Cast(Of mats.CellPropsrControl).Last().tbxValue.Text = """1 2 3"""
-            f.Press(f.Button2)
-            f.Press(f.Button3)
+            f.Press(f.btnSaveDefine)
+            f.Press(f.btnSaveSettings)
             Assert.Contains("Material.singleSkin ""1 2 3""" & vbLf & "Material.active 2", f.Saved("materialManagerDefine.con"))
             Assert.Contains("createCell 1 2" & vbLf & "MaterialManager.damageMod 3" & vbLf, f.Saved("materialManagerSettings.con"))
         End Using
@@ -127,7 +127,7 @@ MaterialManager.damageMod 0.5
             f.Press(f.btnDeleteCell)
             f.lbxCells.SelectedIndex = 0
             f.Press(f.btnDeleteCell)
-            f.Press(f.Button3)
+            f.Press(f.btnSaveSettings)
             f.ReadMaterialSettings()
             Assert.Empty(f.lbxCells.Items)
             Assert.Equal("rem cells" & vbCrLf & vbCrLf, f.tbxHeader.Text)
@@ -170,20 +170,20 @@ MaterialManager.damageMod 0.5
                                           d.tbxPropertyValue.Text = "hit"
                                           d.Button2.PerformClick()
                                       End Sub)
-            Assert.Equal({"damageMod 1"}, Rows(f.Panel1))
+            Assert.Equal({"damageMod 1"}, Rows(f.pnlCellProps))
             f.Press(f.btnAddCellProp, Sub(d)
                                           d.tbxPropertyName.Text = "impactSound"
                                           d.tbxPropertyValue.Text = "hit"
                                           d.Button1.PerformClick()
                                       End Sub)
-            Assert.Equal({"damageMod 1", "impactSound hit"}, Rows(f.Panel1))
+            Assert.Equal({"damageMod 1", "impactSound hit"}, Rows(f.pnlCellProps))
         End Using
     End Sub
 
     <Fact>
     Public Sub SaveDefineWritesEveryMaterialAsItWasRead()
         Using f As New TestForm(Define, Settings)
-            f.Press(f.Button2)
+            f.Press(f.btnSaveDefine)
             Assert.Equal({"materialManagerDefine.con SAVED"}, f.Messages)
             Assert.Equal(Define, f.Saved("materialManagerDefine.con"))
         End Using
@@ -193,7 +193,7 @@ MaterialManager.damageMod 0.5
     Public Sub SaveSettingsWritesEditedHeaderBlankLineAndCells()
         Using f As New TestForm(Define, Settings)
             f.tbxHeader.Text = "rem edited" & vbCrLf & "rem second" & vbCrLf
-            f.Press(f.Button3)
+            f.Press(f.btnSaveSettings)
             Assert.Equal({"materialManagerSettings.con SAVED"}, f.Messages)
             Assert.Equal(Settings.Replace("rem cells", "rem edited" & vbLf & "rem second"), f.Saved("materialManagerSettings.con"))
         End Using
@@ -203,7 +203,7 @@ MaterialManager.damageMod 0.5
     Public Sub SaveThatCannotWriteSaysSo()
         Using f As New TestForm(Define, Settings)
             f.SetPath("matSetnPath", f.Folder & "\missing\materialManagerSettings.con")
-            f.Press(f.Button3)
+            f.Press(f.btnSaveSettings)
             Assert.StartsWith("ERROR SAVING", f.Messages.Single())
         End Using
     End Sub
@@ -242,7 +242,7 @@ Material.name ""glass""
                                          d.Button1.PerformClick()
                                      End Sub)
             Assert.Equal({"friction 0.2"}, Rows(f.pnlMaterialProps))
-            f.Press(f.Button2)
+            f.Press(f.btnSaveDefine)
             Assert.EndsWith("Material.name ""glass""" & vbLf & "Material.friction 0.2" & vbLf, f.Saved("materialManagerDefine.con"))
         End Using
     End Sub
