@@ -10,7 +10,7 @@ Partial Class CellPropsrControl
         End If
         MyBase.Dispose(disposing)
     End Sub
-    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents lblName As System.Windows.Forms.Label
     Friend WithEvents tbxValue As System.Windows.Forms.TextBox
 
     'Required by the Windows Form Designer
@@ -21,21 +21,21 @@ Partial Class CellPropsrControl
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Me.Label1 = New System.Windows.Forms.Label()
+        Me.lblName = New System.Windows.Forms.Label()
         Me.tbxValue = New System.Windows.Forms.TextBox()
         Me.SuspendLayout()
         '
-        'Label1
+        'lblName
         '
-        Me.Label1.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+        Me.lblName.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
                     Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
-        Me.Label1.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Label1.Location = New System.Drawing.Point(0, -2)
-        Me.Label1.Name = "Label1"
-        Me.Label1.Size = New System.Drawing.Size(160, 18)
-        Me.Label1.TabIndex = 0
-        Me.Label1.Text = "lblName"
-        Me.Label1.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.lblName.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.lblName.Location = New System.Drawing.Point(0, -2)
+        Me.lblName.Name = "lblName"
+        Me.lblName.Size = New System.Drawing.Size(160, 18)
+        Me.lblName.TabIndex = 0
+        Me.lblName.Text = "lblName"
+        Me.lblName.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'tbxValue
         '
@@ -49,7 +49,7 @@ Partial Class CellPropsrControl
         'CellPropsrControl
         '
         Me.Controls.Add(Me.tbxValue)
-        Me.Controls.Add(Me.Label1)
+        Me.Controls.Add(Me.lblName)
         Me.Name = "CellPropsrControl"
         Me.Size = New System.Drawing.Size(288, 18)
         Me.ResumeLayout(False)

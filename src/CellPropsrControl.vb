@@ -21,7 +21,7 @@ Public Class CellPropsrControl
 
         ' Add any initialization after the InitializeComponent() call.
         cellProp = owner
-        Label1.Text = owner.name
+        lblName.Text = owner.name
         Me.tbxValue.Text = owner.value
 
     End Sub
@@ -32,7 +32,7 @@ Public Class CellPropsrControl
 
         ' Add any initialization after the InitializeComponent() call.
         matProp = owner
-        Label1.Text = owner.name
+        lblName.Text = owner.name
         Me.tbxValue.Text = owner.value
 
     End Sub
@@ -41,7 +41,7 @@ Public Class CellPropsrControl
     ''' Fires on every keystroke, and once when a constructor fills the box, writing the raw text
     ''' back.
     ''' </summary>
-    Private Sub TextBox1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbxValue.TextChanged
+    Private Sub tbxValue_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbxValue.TextChanged
         If cellProp IsNot Nothing Then
             cellProp.value = tbxValue.Text
         End If

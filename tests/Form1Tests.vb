@@ -27,7 +27,7 @@ MaterialManager.damageMod 0.5
     End Function
 
     Shared Function Rows(panel As Panel) As String()
-        Return panel.Controls.Cast(Of mats.CellPropsrControl).Select(Function(c) c.Label1.Text & " " & c.tbxValue.Text).ToArray()
+        Return panel.Controls.Cast(Of mats.CellPropsrControl).Select(Function(c) c.lblName.Text & " " & c.tbxValue.Text).ToArray()
     End Function
 
     <Fact>
