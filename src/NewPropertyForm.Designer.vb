@@ -17,8 +17,8 @@ Partial Class NewPropertyForm
     Private components As System.ComponentModel.IContainer
 
     Friend WithEvents tbxPropertyName As System.Windows.Forms.TextBox
-    Friend WithEvents Button1 As System.Windows.Forms.Button
-    Friend WithEvents Button2 As System.Windows.Forms.Button
+    Friend WithEvents btnOK As System.Windows.Forms.Button
+    Friend WithEvents btnCancel As System.Windows.Forms.Button
     Friend WithEvents tbxPropertyValue As System.Windows.Forms.TextBox
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents Label2 As System.Windows.Forms.Label
@@ -29,8 +29,8 @@ Partial Class NewPropertyForm
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.tbxPropertyName = New System.Windows.Forms.TextBox
-        Me.Button1 = New System.Windows.Forms.Button
-        Me.Button2 = New System.Windows.Forms.Button
+        Me.btnOK = New System.Windows.Forms.Button
+        Me.btnCancel = New System.Windows.Forms.Button
         Me.tbxPropertyValue = New System.Windows.Forms.TextBox
         Me.Label1 = New System.Windows.Forms.Label
         Me.Label2 = New System.Windows.Forms.Label
@@ -44,22 +44,22 @@ Partial Class NewPropertyForm
         Me.tbxPropertyName.TabIndex = 0
         Me.tbxPropertyName.Text = ""
         '
-        'Button1
+        'btnOK
         '
-        Me.Button1.DialogResult = System.Windows.Forms.DialogResult.OK
-        Me.Button1.Enabled = False
-        Me.Button1.Location = New System.Drawing.Point(144, 96)
-        Me.Button1.Name = "Button1"
-        Me.Button1.TabIndex = 1
-        Me.Button1.Text = "OK"
+        Me.btnOK.DialogResult = System.Windows.Forms.DialogResult.OK
+        Me.btnOK.Enabled = False
+        Me.btnOK.Location = New System.Drawing.Point(144, 96)
+        Me.btnOK.Name = "btnOK"
+        Me.btnOK.TabIndex = 1
+        Me.btnOK.Text = "OK"
         '
-        'Button2
+        'btnCancel
         '
-        Me.Button2.DialogResult = System.Windows.Forms.DialogResult.Cancel
-        Me.Button2.Location = New System.Drawing.Point(48, 96)
-        Me.Button2.Name = "Button2"
-        Me.Button2.TabIndex = 2
-        Me.Button2.Text = "Cancel"
+        Me.btnCancel.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.btnCancel.Location = New System.Drawing.Point(48, 96)
+        Me.btnCancel.Name = "btnCancel"
+        Me.btnCancel.TabIndex = 2
+        Me.btnCancel.Text = "Cancel"
         '
         'tbxPropertyValue
         '
@@ -95,8 +95,8 @@ Partial Class NewPropertyForm
         Me.Controls.Add(Me.Label2)
         Me.Controls.Add(Me.Label1)
         Me.Controls.Add(Me.tbxPropertyValue)
-        Me.Controls.Add(Me.Button2)
-        Me.Controls.Add(Me.Button1)
+        Me.Controls.Add(Me.btnCancel)
+        Me.Controls.Add(Me.btnOK)
         Me.Controls.Add(Me.tbxPropertyName)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedToolWindow
         Me.MinimizeBox = False

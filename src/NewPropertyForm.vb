@@ -15,7 +15,7 @@ Public Class NewPropertyForm
     Public Sub CheckOK()
         ' OK stays disabled until both boxes hold at least one character. Spaces count as filled
         ' in.
-        Button1.Enabled = ((tbxPropertyValue.Text.Length > 0) And (tbxPropertyName.Text.Length > 0))
+        btnOK.Enabled = ((tbxPropertyValue.Text.Length > 0) And (tbxPropertyName.Text.Length > 0))
     End Sub
 
     Property NewPropertyName() As String

@@ -157,10 +157,10 @@ MaterialManager.damageMod 0.5
             f.lbxMaterialsSrc.SelectedIndex = 2
             f.Press(f.btnAddMatProp, Sub(d)
                                          d.tbxPropertyValue.Text = "5"
-                                         okEnabled.Add(d.Button1.Enabled)
+                                         okEnabled.Add(d.btnOK.Enabled)
                                          d.tbxPropertyName.Text = "hardness"
-                                         okEnabled.Add(d.Button1.Enabled)
-                                         d.Button1.PerformClick()
+                                         okEnabled.Add(d.btnOK.Enabled)
+                                         d.btnOK.PerformClick()
                                      End Sub)
             Assert.Equal({False, True}, okEnabled)
             Assert.Equal({"friction 0.6", "hardness 5"}, Rows(f.pnlMaterialProps))
@@ -168,13 +168,13 @@ MaterialManager.damageMod 0.5
             f.Press(f.btnAddCellProp, Sub(d)
                                           d.tbxPropertyName.Text = "impactSound"
                                           d.tbxPropertyValue.Text = "hit"
-                                          d.Button2.PerformClick()
+                                          d.btnCancel.PerformClick()
                                       End Sub)
             Assert.Equal({"damageMod 1"}, Rows(f.pnlCellProps))
             f.Press(f.btnAddCellProp, Sub(d)
                                           d.tbxPropertyName.Text = "impactSound"
                                           d.tbxPropertyValue.Text = "hit"
-                                          d.Button1.PerformClick()
+                                          d.btnOK.PerformClick()
                                       End Sub)
             Assert.Equal({"damageMod 1", "impactSound hit"}, Rows(f.pnlCellProps))
         End Using
@@ -239,7 +239,7 @@ Material.name ""glass""
             f.Press(f.btnAddMatProp, Sub(d)
                                          d.tbxPropertyName.Text = "friction"
                                          d.tbxPropertyValue.Text = "0.2"
-                                         d.Button1.PerformClick()
+                                         d.btnOK.PerformClick()
                                      End Sub)
             Assert.Equal({"friction 0.2"}, Rows(f.pnlMaterialProps))
             f.Press(f.btnSaveDefine)
