@@ -11,7 +11,7 @@ Public Class Form1
 
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ReadMaterialFiles(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
         homedir = System.Windows.Forms.Application.StartupPath
         matDefPath = homedir & "\materialManagerDefine.con"
@@ -368,7 +368,7 @@ Public Class Form1
     End Sub
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Both files are read at startup from the program's own folder.
-        Button1_Click(Nothing, Nothing)
+        ReadMaterialFiles(Nothing, Nothing)
     End Sub
     Dim supressDstSelected = False
     Private Sub btnSelectAllFromSrc_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSelectAllFromSrc.Click
@@ -495,7 +495,7 @@ Public Class Form1
         lbxMasterCellList.Items.Remove(delCell)
         btnResetCells_Click(Nothing, Nothing) ' reset the cells listbox
     End Sub
-    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSaveSettings.Click
+    Private Sub btnSaveSettings_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSaveSettings.Click
         Dim objWriter As StreamWriter
         Try
             Dim file As New System.IO.FileInfo(matSetnPath)
@@ -534,7 +534,7 @@ Public Class Form1
             End Try
         End Try
     End Sub
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSaveDefine.Click
+    Private Sub btnSaveDefine_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSaveDefine.Click
         Dim objWriter As StreamWriter
         Try
             Dim file As New System.IO.FileInfo(matDefPath)

@@ -17,7 +17,7 @@ Public Class TestForm
         Directory.CreateDirectory(Folder)
         File.WriteAllText(Path.Combine(Folder, "materialManagerDefine.con"), defineText)
         File.WriteAllText(Path.Combine(Folder, "materialManagerSettings.con"), settingsText)
-        ' What Button1_Click does at start, with this folder in place of Application.StartupPath.
+        ' What ReadMaterialFiles does at start, with this folder in place of Application.StartupPath.
         SetPath("matDefPath", Folder & "\materialManagerDefine.con")
         SetPath("matSetnPath", Folder & "\materialManagerSettings.con")
         ReadMaterialDefines()
